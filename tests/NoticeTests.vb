@@ -42,9 +42,9 @@ Public Class NoticeTests
 
     <Test()> _
     Public Sub NoticeWindowShowsTheNoticeForAllOrForWebCustomers()
-        StringAssert.Contains("12月30日から1月3日までお休みします。", Find(OpenNotice("Button1"), "RichTextBox1").Text)
-        CloseWindows()
-        OpenMainWindow()
+        Dim notice As Form2 = OpenNotice("Button1")
+        StringAssert.Contains("12月30日から1月3日までお休みします。", Find(notice, "RichTextBox1").Text)
+        notice.Close()
         StringAssert.Contains("Web注文は毎日受け付けています。", Find(OpenNotice("Button2"), "RichTextBox1").Text)
     End Sub
 
