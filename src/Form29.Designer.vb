@@ -45,6 +45,7 @@ Partial Class Form2
         Me.TrackBar1.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
         Me.TrackBar1.Location = New System.Drawing.Point(328, 9)
         Me.TrackBar1.Maximum = 200
+        Me.TrackBar1.Minimum = 10
         Me.TrackBar1.Name = "TrackBar1"
         Me.TrackBar1.Size = New System.Drawing.Size(172, 45)
         Me.TrackBar1.TabIndex = 11

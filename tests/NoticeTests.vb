@@ -66,6 +66,9 @@ Public Class NoticeTests
         bar.Value = 150
         GetType(TrackBar).GetMethod("OnScroll", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(bar, New Object() {EventArgs.Empty})
         Assert.AreEqual(1.5F, CType(Find(notice, "RichTextBox1"), RichTextBox).ZoomFactor)
+        bar.Value = bar.Minimum
+        GetType(TrackBar).GetMethod("OnScroll", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(bar, New Object() {EventArgs.Empty})
+        Assert.Greater(CType(Find(notice, "RichTextBox1"), RichTextBox).ZoomFactor, 1.0F / 64)
         CType(Find(notice, "Button1"), Button).PerformClick()
         Assert.IsTrue(notice.IsDisposed)
     End Sub
