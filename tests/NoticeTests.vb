@@ -32,6 +32,12 @@ Public Class NoticeTests
         Return notice
     End Function
 
+    ' Moves the zoom bar as a user's drag does: sets its value and raises Scroll.
+    Private Shared Sub ScrollTo(ByVal bar As TrackBar, ByVal value As Integer)
+        bar.Value = value
+        GetType(TrackBar).GetMethod("OnScroll", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(bar, New Object() {EventArgs.Empty})
+    End Sub
+
     <Test()> _
     Public Sub MainWindowButtonsChooseTheNoticesAndOpenTheNoticeWindow()
         OpenNotice("Button2").Close()
@@ -63,12 +69,11 @@ Public Class NoticeTests
     Public Sub ZoomBarZoomsAndBackClosesTheNoticeWindow()
         Dim notice As Form2 = OpenNotice("Button1")
         Dim bar As TrackBar = CType(Find(notice, "TrackBar1"), TrackBar)
-        bar.Value = 150
-        GetType(TrackBar).GetMethod("OnScroll", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(bar, New Object() {EventArgs.Empty})
-        Assert.AreEqual(1.5F, CType(Find(notice, "RichTextBox1"), RichTextBox).ZoomFactor)
-        bar.Value = bar.Minimum
-        GetType(TrackBar).GetMethod("OnScroll", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(bar, New Object() {EventArgs.Empty})
-        Assert.Greater(CType(Find(notice, "RichTextBox1"), RichTextBox).ZoomFactor, 1.0F / 64)
+        Dim text As RichTextBox = CType(Find(notice, "RichTextBox1"), RichTextBox)
+        ScrollTo(bar, 150)
+        Assert.AreEqual(1.5F, text.ZoomFactor)
+        ScrollTo(bar, bar.Minimum)
+        Assert.Greater(text.ZoomFactor, 1.0F / 64)
         CType(Find(notice, "Button1"), Button).PerformClick()
         Assert.IsTrue(notice.IsDisposed)
     End Sub
