@@ -85,7 +85,7 @@ l_DL:
         Me.Close()
     End Sub
 
-    Private Sub Form29_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub Form2_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Label2.Visible = False
 
     End Sub
